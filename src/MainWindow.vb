@@ -1,15 +1,15 @@
 Partial Class MainWindow
 
     ''' <summary>
-    ''' check is False until the first tick reveals the countdown; after that each tick counts down
-    ''' one second.
+    ''' countdownShown is False until the first tick reveals the countdown; after that each tick
+    ''' counts down one second.
     ''' </summary>
-    Dim check As Boolean
+    Dim countdownShown As Boolean
     ''' <summary>
     ''' Close state: 0 = launcher shown, 1 = hidden and waiting, 2 = countdown running, 3 = closing
     ''' allowed.
     ''' </summary>
-    Dim check1 As Byte = 0
+    Dim closeState As Byte = 0
 
     <STAThread()> Public Shared Sub Main()
         Application.Run(New MainWindow)
@@ -25,7 +25,7 @@ Partial Class MainWindow
     Private Sub CountTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountTimer.Tick
         ' The first tick comes 300000 ms (5 minutes) after hiding. It switches to 1000 ms ticks,
         ' so the label's 120 lasts about 2 minutes.
-        If check = False Then
+        If countdownShown = False Then
             CountTimer.Enabled = False
             CountTimer.Interval = 1000
             Me.Opacity = 100
@@ -46,11 +46,11 @@ Partial Class MainWindow
             Me.SecLable.Visible = True
             Me.MessageGroupBox.Visible = True
             Me.MessageGroupLable.Visible = True
-            check = True
+            countdownShown = True
             ' From here until the count reaches zero, every close attempt is refused with a
             ' message.
-            check1 = 2
-        ElseIf check = True Then
+            closeState = 2
+        ElseIf countdownShown = True Then
             Dim CL As Byte
             ' The count is stored only in the label text. CL is a Byte, so the value must stay
             ' within 0 to 255.
@@ -61,7 +61,7 @@ Partial Class MainWindow
                 ' This clears the always-on-top setting made when the window was hidden.
                 Me.TopMost = False
                 MsgBox("これは5分前あなたが終了させた" & vbCrLf & "妙なランチャーの隠しジョークです。" & vbCrLf & "結構びっくりしました？", MsgBoxStyle.Information, "すいません。")
-                check1 = 3
+                closeState = 3
                 Me.ControlBox = True
             End If
         End If
@@ -99,7 +99,7 @@ Partial Class MainWindow
         Me.Location = New Point(-800, -800)
         CountTimer.Enabled = True
         Me.Text = "EndWindows"
-        check1 = 1
+        closeState = 1
     End Sub
 #End Region
 
@@ -108,7 +108,7 @@ Partial Class MainWindow
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing from the launcher does the same as the 終了 button: the window hides and the
         ' 5-minute timer starts.
-        If check1 = 0 Then
+        If closeState = 0 Then
             e.Cancel = True
             Me.TopMost = True
             Me.Opacity = 0
@@ -117,13 +117,13 @@ Partial Class MainWindow
             Me.Location = New Point(-800, -800)
             CountTimer.Enabled = True
             Me.Text = "EndWindows"
-            check1 = 1
-        ElseIf check1 = 1 Then
+            closeState = 1
+        ElseIf closeState = 1 Then
             e.Cancel = True
-        ElseIf check1 = 2 Then
+        ElseIf closeState = 2 Then
             e.Cancel = True
             MsgBox("終了できません。", MsgBoxStyle.Critical, "EndWindows")
-        ElseIf check1 = 3 Then
+        ElseIf closeState = 3 Then
             e.Cancel = False
         End If
     End Sub
