@@ -105,7 +105,7 @@ Partial Class MainWindow
 
 #Region "FormClose"
     '------------------------------ここからはＯｋボタンが押された時にフォームを閉じようとする時の動作です------------------------------
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub MainWindow_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing from the launcher does the same as the 終了 button: the window hides and the
         ' 5-minute timer starts.
         If closeState = 0 Then
